@@ -10,6 +10,7 @@ Imports System.Text
 
 Partial Class PharmacyStore_IndentPreparation
     Inherits System.Web.UI.Page
+    Implements System.Web.SessionState.IRequiresSessionState
 
     Dim decimalCount As Decimal
     Dim objGenFun As New GenFunction
@@ -330,8 +331,9 @@ Partial Class PharmacyStore_IndentPreparation
                         dr("Removed") = CType(dtnew.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value
                         dr("ITN_SLNO") = Val(CType(dtnew.Items(i).FindControl("hidItnSlno"), HtmlInputHidden).Value.Trim())
                         dr("PSTITN_QOH") = CType(dtnew.Items(i).FindControl("txtQOH"), HtmlInputText).Value
-                        dr("Loc_stock") = CType(dtnew.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value
-                        dr("ROLQTY") = CType(dtnew.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value
+                        dr("Loc_stock") = Val(CType(dtnew.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value)
+                        dr("POQTY") = Val(CType(dtnew.Items(i).FindControl("txtPOQty"), HtmlInputText).Value)
+                        dr("ROLQTY") = Val(CType(dtnew.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value)
                         dr("ReqSlno") = CType(dtnew.Items(i).FindControl("hdnReqSlno"), HtmlInputHidden).Value
                         dt.Rows.Add(dr)
 
@@ -394,8 +396,9 @@ Partial Class PharmacyStore_IndentPreparation
                             virtualSlno = virtualSlno - 1
                         End If
                         dr("PSTITN_QOH") = CType(.FindControl("txtfooterQOH"), HtmlInputText).Value
-                        dr("Loc_stock") = CType(.FindControl("hdnFootlocStock"), HtmlInputText).Value
-                        dr("ROLQTY") = CType(.FindControl("txtFootROLQty"), HtmlInputText).Value
+                        dr("Loc_stock") = Val(CType(.FindControl("hdnFootlocStock"), HtmlInputText).Value)
+                        dr("POQTY") = Val(CType(.FindControl("txtFootPoQTy"), HtmlInputText).Value)
+                        dr("ROLQTY") = Val(CType(.FindControl("txtFootROLQty"), HtmlInputText).Value)
                         dr("ReqSlno") = CType(.FindControl("hdnFootReqSlno"), HtmlInputHidden).Value
                         dr("VSl") = virtualSlno
                     End With
@@ -427,6 +430,7 @@ Partial Class PharmacyStore_IndentPreparation
                                 CType(.FindControl("txtfooterQOH"), HtmlInputText).Value = CType(RptAddItems.Items(i).FindControl("txtQOH"), HtmlInputText).Value
                                 CType(.FindControl("hdnFootlocStock"), HtmlInputText).Value = CType(RptAddItems.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value
                                 CType(.FindControl("txtFootROLQty"), HtmlInputText).Value = CType(RptAddItems.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value
+                                CType(.FindControl("txtFootPoQTy"), HtmlInputText).Value = CType(RptAddItems.Items(i).FindControl("txtPOQty"), HtmlInputText).Value
 
                                 CType(.FindControl("HidSaved"), HtmlInputHidden).Value = CType(RptAddItems.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
                                 CType(.FindControl("hidRemoved"), HtmlInputHidden).Value = CType(RptAddItems.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value
@@ -467,8 +471,9 @@ Partial Class PharmacyStore_IndentPreparation
                         dr("Saved") = CType(dtnew.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
                         dr("ITN_SLNO") = CType(dtnew.Items(i).FindControl("hidItnSlno"), HtmlInputHidden).Value
                         dr("PSTITN_QOH") = CType(dtnew.Items(i).FindControl("txtQOH"), HtmlInputText).Value
-                        dr("Loc_stock") = CType(dtnew.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value
-                        dr("ROLQTY") = CType(dtnew.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value
+                        dr("Loc_stock") = Val(CType(dtnew.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value)
+                        dr("POQTY") = Val(CType(dtnew.Items(i).FindControl("txtPOQty"), HtmlInputText).Value)
+                        dr("ROLQTY") = Val(CType(dtnew.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value)
                         dr("ReqSlno") = CType(dtnew.Items(i).FindControl("hdnReqSlno"), HtmlInputHidden).Value
                         dr("Saved") = CType(dtnew.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
                         If e.CommandArgument = CType(dtnew.Items(i).FindControl("slnohidden"), HtmlInputHidden).Value Then

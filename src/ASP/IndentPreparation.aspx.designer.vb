@@ -1915,7 +1915,7 @@ Namespace ASP
             __ctrl.TemplateControl = Me
             __ctrl.ID = "divremarks"
             CType(__ctrl, IAttributeAccessor).SetAttribute("class", "divremarks")
-            CType(__ctrl, IAttributeAccessor).SetAttribute("style", "height: 112px; display: none;" & vbCrLf & "                    line-height: 28px; width: 312px; display: none; border-style: ridge; background-color: White;" & vbCrLf & "                    width: 500px; overflow: hidden;")
+            CType(__ctrl, IAttributeAccessor).SetAttribute("style", "height: 112px;" & vbCrLf & "                    line-height: 28px; display: none; border-style: ridge; background-color: White;" & vbCrLf & "                    width: 500px; overflow: hidden;")
             Dim __parser As IParserAccessor = CType(__ctrl, IParserAccessor)
             __parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                    <div style=""color: Black; margin-left: 15px; margin-right: 10px;"">" & vbCrLf & "                        "))
             Dim __ctrl1 As HtmlGenericControl = Me.__BuildControllblCanctext()
