@@ -5,12 +5,12 @@
 set -euo pipefail
 cd "$(dirname "$0")"
 ROOT=$PWD
-SITE_PORT=${SITE_PORT:-8787} FCGI_PORT=${FCGI_PORT:-9787} PG_PORT=${PG_PORT:-5787}
+SITE_PORT=8787 FCGI_PORT=9787 PG_PORT=5787  # site/web.config names the database port too
 PG_BIN=$(ls -d /usr/lib/postgresql/*/bin | sort -V | tail -n 1)
 mkdir -p var/home var/tmp var/nginx var/log
 
 # the site: the page's assembly in site/bin, the client libraries from Debian's packages
-dotnet build src/App.vbproj -c Release -nologo -v q -clp:ErrorsOnly
+dotnet build src/App.vbproj -c Release -nologo -v q -clp:"ErrorsOnly;NoSummary"
 mkdir -p site/jqueryui/js site/jqueryui/css/cupertino
 cp /usr/share/javascript/jquery/jquery.min.js /usr/share/javascript/jquery-ui/jquery-ui.min.js site/jqueryui/js/
 cp /usr/share/javascript/jquery-ui-themes/cupertino/jquery-ui.min.css site/jqueryui/css/cupertino/jquery-ui-1.10.0.custom.css
@@ -25,7 +25,7 @@ if ! runuser -u postgres -- "$PG_BIN/pg_ctl" -D "$ROOT/var/pg" status >/dev/null
   runuser -u postgres -- "$PG_BIN/pg_ctl" -D "$ROOT/var/pg" -l "$ROOT/var/pg/server.log" -w \
     -o "-h 127.0.0.1 -p $PG_PORT -k $ROOT/var/pg" start >/dev/null
 fi
-psql_do() { psql -h 127.0.0.1 -p "$PG_PORT" -U postgres -v ON_ERROR_STOP=1 -q "$@"; }
+psql_do() { PGOPTIONS="-c client_min_messages=warning" psql -h 127.0.0.1 -p "$PG_PORT" -U postgres -v ON_ERROR_STOP=1 -q "$@"; }
 if [ -z "$(psql_do -tAc "SELECT 1 FROM pg_database WHERE datname = 'pharmacy'")" ]; then
   psql_do -c "CREATE ROLE pharmacy LOGIN PASSWORD 'pharmacy'" -c "CREATE DATABASE pharmacy OWNER pharmacy"
   RESEED=1
