@@ -42,6 +42,16 @@ Public Class SpecificIndentTests
     End Sub
 
     <Fact>
+    Public Sub ClearEmptiesTheEntryRow()
+        Dim browser As New Browser()
+        browser.AddItem("IT001", "5")
+        browser.Post(image:=browser.Entry("ImageButton4"), changes:=New Dictionary(Of String, String) From {
+            {browser.Entry("TxtItem"), "Ibuprofen 400mg Tab"}, {browser.Entry("TxtItemhidden"), "IT006"}, {browser.Entry("TxtQty"), "7"}, {browser.Entry("txtUnit"), "Strip"}})
+        Assert.Equal({"", "", "0", ""}, {browser.Values("TxtItem").Last(), browser.Values("TxtItemhidden").Last(), browser.Values("TxtQty").Last(), browser.Values("txtUnit").Last()})
+        Assert.Equal({"5"}, browser.Values("TxtQtybind"))
+    End Sub
+
+    <Fact>
     Public Sub SaveChecksGiveTheirMessagesAndNewClearsTheScreen()
         Dim browser As New Browser()
         browser.Post("btSave")
