@@ -139,7 +139,7 @@ Namespace Cylaza.Mediware.CAS.Core
                             Dim requisitionLine = If(String.IsNullOrEmpty(line.ReqSlno), DBNull.Value, CObj(CInt(line.ReqSlno)))
                             DataAccess.Execute(connection, "INSERT INTO indentdetail (inc_slno, it_code, inn_qty, inn_ordqty, ind_date, su_code, srn_slno) VALUES ($1, $2, $3, $4, $5, NULLIF($6, ''), $7)",
                                 indent.INC_SLNO, line.IT_CODE, line.INN_QTY, line.INN_ORDQTY, line.IND_DATE, line.SU_CODE, requisitionLine)
-                            DataAccess.Execute(connection, "UPDATE storereqdetail SET src_status = 'I' WHERE srn_slno = $1", requisitionLine)
+                            If Not IsDBNull(requisitionLine) Then DataAccess.Execute(connection, "UPDATE storereqdetail SET src_status = 'I' WHERE srn_slno = $1", requisitionLine)
                         End If
                     Next
                     transaction.Commit()
