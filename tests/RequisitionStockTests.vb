@@ -18,7 +18,7 @@ Public Class RequisitionStockTests
         browser.Post("IndentTypeDdl", changes:=Fields("IndentTypeDdl", "P"))
         Assert.Equal({"Warning: Must select any one outlet"}, browser.Messages())
         browser.Post("IndentTypeDdl", changes:=Fields("IndentTypeDdl", "P", "txtOutlet", "OP Pharmacy", "txtoutlethidden", "OP01"))
-        Assert.Equal({"Paracetamol 500mg Tab:30.00", "Vitamin B Complex Syrup:5.00"}, Rows(browser))
+        Assert.Equal({"Paracetamol 500mg Tab:100.00", "Vitamin B Complex Syrup:20.00"}, Rows(browser))
         Assert.All(browser.Values("hdnReqSlno"), Sub(line) Assert.NotEqual("", line))
         browser.Post("BtnOutletChange", changes:=Fields("txtOutlet", "Emergency Pharmacy", "txtoutlethidden", "ER01"))
         Assert.Equal({"Warning: No item found"}, browser.Messages())
@@ -33,7 +33,7 @@ Public Class RequisitionStockTests
         Dim requisitions = browser.Html
 
         browser.Post("btnPendStorereq", changes:=Fields("hdnPendSrcSlno", "SRQ003,SRQ004", "hdnItemWiseSelect", "N"))
-        Assert.Equal({"Amoxicillin 250mg Cap:50.00", "Ibuprofen 400mg Tab:0.00", "Atorvastatin 10mg Tab:50.00", "Azithromycin 500mg Tab:30.00"}, Rows(browser))
+        Assert.Equal({"Amoxicillin 250mg Cap:50.00", "Ibuprofen 400mg Tab:30.00", "Atorvastatin 10mg Tab:15.00", "Azithromycin 500mg Tab:10.00"}, Rows(browser))
         browser.Html = requisitions
         browser.Post("btnPendStorereq", changes:=Fields("hdnPendSrcSlno", "SRQ003,SRQ004", "hdnItemWiseSelect", "N", "txtMaxItems", "3"))
         Assert.Equal(3, Rows(browser).Count)
@@ -43,7 +43,7 @@ Public Class RequisitionStockTests
         Assert.Contains("ShowStoreReqDialog();", browser.Html)
         Assert.Equal({"IT002", "IT006", "IT005", "IT007"}, browser.Values("hdnitCode"))
         browser.Post("btnPendStorereq", changes:=Fields("hdnPendSrcSlno", "SRQ003,SRQ004", "hdnItemWiseSelect", "N", "hdnPendItCode", "IT006,IT007"))
-        Assert.Equal({"Ibuprofen 400mg Tab:0.00", "Azithromycin 500mg Tab:30.00"}, Rows(browser))
+        Assert.Equal({"Ibuprofen 400mg Tab:30.00", "Azithromycin 500mg Tab:10.00"}, Rows(browser))
     End Sub
 
     <Fact>
@@ -94,11 +94,12 @@ Public Class RequisitionStockTests
         browser.Post("IndentTypeDdl", changes:=Fields("IndentTypeDdl", "R"))
         Assert.Contains(requisition, browser.Values("hdnSrcSlno"))
         browser.Post("btnPendStorereq", changes:=Fields("hdnPendSrcSlno", requisition, "hdnItemWiseSelect", "N"))
-        Assert.Equal({"Ceftriaxone 1g Inj:20.00"}, Rows(browser))
+        Assert.Equal({"Ceftriaxone 1g Inj:9.00"}, Rows(browser))
         Dim number = browser.Value("indentnumber")
         browser.Post("btSave")
         Assert.Equal({"Success: Indent Prepared..."}, browser.Messages())
         Assert.Equal("I", Database.Scalar("SELECT src_status FROM storereqdetail WHERE src_slno = $1", requisition))
+        Assert.Equal(9D, CDec(Database.Scalar("SELECT d.inn_qty FROM indentdetail d JOIN storereqdetail r USING (srn_slno) WHERE r.src_slno = $1", requisition)))
         Assert.Equal("R", Database.Scalar("SELECT m.inc_type FROM indentmast m JOIN indentdetail d USING (inc_slno) JOIN storereqdetail r USING (srn_slno) WHERE r.src_slno = $1 AND m.in_no = $2", requisition, number))
         browser.Post("IndentTypeDdl", changes:=Fields("IndentTypeDdl", "R"))
         Assert.DoesNotContain(requisition, browser.Values("hdnSrcSlno"))

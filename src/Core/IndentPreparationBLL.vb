@@ -4,9 +4,10 @@ Namespace Cylaza.Mediware.CAS.Core
 
         ' What the item grid binds of an item i, with its supplier s, the stock ls of the location (the
         ' store's when none), the store's stock ss and open purchase orders po (joined by StoreJoins);
-        ' rows loaded for a new indent suggest the re-order level less the stock, never below zero.
+        ' rows loaded from stock suggest the re-order level less the stock, never below zero.
         Private Const ItemColumns As String = "row_number() OVER w AS sl, row_number() OVER w AS vsl, i.itc_name AS item, i.it_code AS itemcode, s.su_code AS supcode, s.suc_name AS supplier, i.itc_unit AS unit, ss.itn_qoh AS pstitn_qoh, ls.itn_qoh AS loc_stock, po.poqty, COALESCE(ls.itn_rolqty, ss.itn_rolqty) AS rolqty"
-        Private Const NewRowColumns As String = ", GREATEST(COALESCE(ls.itn_rolqty, ss.itn_rolqty) - COALESCE(ls.itn_qoh, ss.itn_qoh), 0.00) AS quantity, '0' AS saved, '0' AS removed, 0 AS itn_slno"
+        Private Const NewRowColumns As String = ", '0' AS saved, '0' AS removed, 0 AS itn_slno"
+        Private Const SuggestedQuantity As String = ", GREATEST(COALESCE(ls.itn_rolqty, ss.itn_rolqty) - COALESCE(ls.itn_qoh, ss.itn_qoh), 0.00) AS quantity"
 
         Private Shared Function StoreJoins(ByVal store As String) As String
             Return " LEFT JOIN storestock ss ON ss.st_code = " & store & " AND ss.it_code = i.it_code LEFT JOIN pendingpo po ON po.st_code = " & store & " AND po.it_code = i.it_code "
@@ -58,14 +59,14 @@ Namespace Cylaza.Mediware.CAS.Core
         ' Items of the outlet with their stock there; reorderLevel R takes only those at or below their re-order level,
         ' poType N leaves out items on an open purchase order.
         Public Function GetStockInOutletitems(ByVal outletCode As String, ByVal storeCode As String, ByVal reorderLevel As String, ByVal quotationBased As String, ByVal poType As String) As DataTable
-            Return DataAccess.GetTable("SELECT " & ItemColumns & NewRowColumns & ", CURRENT_DATE AS date, '' AS reqslno " &
+            Return DataAccess.GetTable("SELECT " & ItemColumns & NewRowColumns & SuggestedQuantity & ", CURRENT_DATE AS date, '' AS reqslno " &
                 "FROM outletstock ls JOIN item i ON i.it_code = ls.it_code LEFT JOIN supplier s ON s.su_code = i.su_code" & StoreJoins("$1") &
                 "WHERE ls.ou_code = $3 AND ($4 <> 'R' OR ls.itn_qoh <= ls.itn_rolqty) AND ($2 = 'O' OR po.poqty IS NULL) WINDOW w AS (ORDER BY i.itc_name) ORDER BY i.itc_name", storeCode, poType, outletCode, reorderLevel)
         End Function
 
         ' Items of the store with their stock, as GetStockInOutletitems, of the ABC class and the categories given (all when empty).
         Public Function GetStockInStoreitems(ByVal storeCode As String, ByVal reorderLevel As String, ByVal quotationBased As String, ByVal abcClass As String, ByVal categoryCodes As String, ByVal poType As String) As DataTable
-            Return DataAccess.GetTable("SELECT " & ItemColumns & NewRowColumns & ", CURRENT_DATE AS date, '' AS reqslno " &
+            Return DataAccess.GetTable("SELECT " & ItemColumns & NewRowColumns & SuggestedQuantity & ", CURRENT_DATE AS date, '' AS reqslno " &
                 "FROM item i LEFT JOIN supplier s ON s.su_code = i.su_code LEFT JOIN outletstock ls ON FALSE" & StoreJoins("$1") &
                 "WHERE ss.st_code IS NOT NULL AND ($3 <> 'R' OR ss.itn_qoh <= ss.itn_rolqty) AND ($4 = '' OR i.itc_abcclass = $4) AND (cardinality($5::text[]) = 0 OR i.medcatcode = ANY($5)) AND ($2 = 'O' OR po.poqty IS NULL) " &
                 "WINDOW w AS (ORDER BY i.itc_name) ORDER BY i.itc_name", storeCode, poType, reorderLevel, If(abcClass, ""), DataAccess.QuotedList(categoryCodes))
@@ -73,9 +74,9 @@ Namespace Cylaza.Mediware.CAS.Core
 
         ' Lines of the store's requisitions in the given status (S: pending): of the outlet, or when it is empty
         ' those of wards and departments; of the requisitions and items listed (all when empty); at most maxItems
-        ' (0: all). Requisitions of an outlet take its stock and re-order level.
+        ' (0: all), with the quantity requested. Requisitions of an outlet take its stock and re-order level.
         Public Function GetPendingRequesition(ByVal status As Char, ByVal storeCode As String, ByVal hospitalCode As String, ByVal outletCode As String, ByVal quotationBased As String, ByVal maxItems As Integer, ByVal requisitions As String, ByVal itemCodes As String, ByVal poType As String) As DataTable
-            Return DataAccess.GetTable("SELECT " & ItemColumns & NewRowColumns & ", r.sr_no, r.srd_date AS date, r.src_slno, r.src_request, d.srn_slno AS reqslno " &
+            Return DataAccess.GetTable("SELECT " & ItemColumns & NewRowColumns & ", d.srn_qty AS quantity, r.sr_no, r.srd_date AS date, r.src_slno, r.src_request, d.srn_slno AS reqslno " &
                 "FROM storereq r JOIN storereqdetail d ON d.src_slno = r.src_slno JOIN item i ON i.it_code = d.it_code LEFT JOIN supplier s ON s.su_code = i.su_code" & StoreJoins("$1") &
                 "LEFT JOIN outletstock ls ON ls.ou_code = r.ou_code AND ls.it_code = i.it_code WHERE r.st_code = $1 AND d.src_status = $3 AND COALESCE(r.ou_code, '') = $4 AND ($2 = 'O' OR po.poqty IS NULL) " &
                 "AND (cardinality($5::text[]) = 0 OR r.src_slno = ANY($5)) AND (cardinality($6::text[]) = 0 OR i.it_code = ANY($6)) WINDOW w AS (ORDER BY r.srd_date, r.sr_no, i.itc_name) ORDER BY r.srd_date, r.sr_no, i.itc_name LIMIT NULLIF($7, 0)",
