@@ -3,52 +3,59 @@ Imports Npgsql
 
 Namespace Cylaza.Mediware.CAS.Core
 
-    ' Runs SQL on the database of the "PharmacyDB" connection string; values go as the
-    ' positional parameters $1, $2, ...
+    ' Runs the BLL's commands on the database of the "PharmacyDB" connection string; a command
+    ' with no connection gets one of its own, a value of Nothing goes as NULL.
     Public Class DataAccess
 
-        Public Shared Function Open() As NpgsqlConnection
-            Dim connection As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("PharmacyDB").ConnectionString)
-            connection.Open()
-            Return connection
+        Public Shared Function OpenConnection() As NpgsqlConnection
+            Dim con As New NpgsqlConnection(ConfigurationManager.ConnectionStrings("PharmacyDB").ConnectionString)
+            con.Open()
+            Return con
         End Function
 
-        Public Shared Function GetTable(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-            Using connection = Open()
-                Return GetTable(connection, sql, values)
+        Public Shared Function GetTable(ByVal cmd As NpgsqlCommand) As DataTable
+            If IsNothing(cmd.Connection) Then
+                Using con As NpgsqlConnection = OpenConnection()
+                    cmd.Connection = con
+                    Return GetTable(cmd)
+                End Using
+            End If
+            SetNullValues(cmd)
+            Dim dt As New DataTable
+            Using dr As NpgsqlDataReader = cmd.ExecuteReader()
+                dt.Load(dr)
             End Using
+            Return dt
         End Function
 
-        Public Shared Function GetTable(ByVal connection As NpgsqlConnection, ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
-            Dim table As New DataTable()
-            Using reader = Command(connection, sql, values).ExecuteReader()
-                table.Load(reader)
-            End Using
-            Return table
+        Public Shared Function Execute(ByVal cmd As NpgsqlCommand) As Integer
+            If IsNothing(cmd.Connection) Then
+                Using con As NpgsqlConnection = OpenConnection()
+                    cmd.Connection = con
+                    Return Execute(cmd)
+                End Using
+            End If
+            SetNullValues(cmd)
+            Return cmd.ExecuteNonQuery()
         End Function
 
-        Public Shared Function Execute(ByVal connection As NpgsqlConnection, ByVal sql As String, ByVal ParamArray values() As Object) As Integer
-            Return Command(connection, sql, values).ExecuteNonQuery()
-        End Function
-
-        Public Shared Function Execute(ByVal sql As String, ByVal ParamArray values() As Object) As Integer
-            Using connection = Open()
-                Return Execute(connection, sql, values)
-            End Using
-        End Function
-
-        Private Shared Function Command(ByVal connection As NpgsqlConnection, ByVal sql As String, ByVal values() As Object) As NpgsqlCommand
-            Dim cmd As New NpgsqlCommand(sql, connection)
-            For Each value In values
-                cmd.Parameters.Add(New NpgsqlParameter With {.Value = If(value, DBNull.Value)})
+        Private Shared Sub SetNullValues(ByVal cmd As NpgsqlCommand)
+            For Each prm As NpgsqlParameter In cmd.Parameters
+                If IsNothing(prm.Value) Then
+                    prm.Value = DBNull.Value
+                End If
             Next
-            Return cmd
-        End Function
+        End Sub
 
         ' A list that the page built for a quoted SQL list (a','b, quotes doubled), as an array.
-        Public Shared Function QuotedList(ByVal list As String) As String()
-            If String.IsNullOrEmpty(list) Then Return New String() {}
-            Return list.Split(New String() {"','"}, StringSplitOptions.None).Select(Function(code) code.Replace("''", "'")).ToArray()
+        Public Shared Function QuotedList(ByVal List As String) As String()
+            Dim Codes As New List(Of String)
+            If Not String.IsNullOrEmpty(List) Then
+                For Each Code As String In List.Split(New String() {"','"}, StringSplitOptions.None)
+                    Codes.Add(Code.Replace("''", "'"))
+                Next
+            End If
+            Return Codes.ToArray()
         End Function
 
     End Class

@@ -1,18 +1,26 @@
+Imports Npgsql
+
 Namespace Cylaza.Mediware.CAS.Core
 
     Public Class PharmacyStoreBLL
 
-        Public Function GetStoreParams(ByVal storeCode As String) As DataTable
-            Return DataAccess.GetTable("SELECT * FROM pharmacystore WHERE st_code = $1", storeCode)
+        Public Function GetStoreParams(ByVal StoreCode As String) As DataTable
+            Dim cmd As New NpgsqlCommand("SELECT * FROM PHARMACYSTORE WHERE PHARMACYSTORE.ST_CODE = @StoreCode")
+            cmd.Parameters.AddWithValue("StoreCode", StoreCode)
+            Return DataAccess.GetTable(cmd)
         End Function
 
         Public Function GetInventorySettingsForHospital() As DataTable
-            Return DataAccess.GetTable("SELECT hon_decimal, hon_inventorydecimal FROM hospital ORDER BY ho_code LIMIT 1")
+            Return DataAccess.GetTable(New NpgsqlCommand("SELECT HOSPITAL.HON_DECIMAL, HOSPITAL.HON_INVENTORYDECIMAL FROM HOSPITAL ORDER BY HOSPITAL.HO_CODE LIMIT 1"))
         End Function
 
-        ' Marks an indent of the store cancelled; False when the store has no such indent.
-        Public Function UpdateIndentCancellation(ByVal indentSlno As String, ByVal userCode As String, ByVal storeCode As String) As Boolean
-            Return DataAccess.Execute("UPDATE indentmast SET inc_cancel = 'Y', inc_cancelby = $2, ind_canceldate = now() WHERE inc_slno = $1 AND st_code = $3", indentSlno, userCode, storeCode) > 0
+        ' False when the store has no such indent.
+        Public Function UpdateIndentCancellation(ByVal IndSlno As String, ByVal UserCode As String, ByVal StoreCode As String) As Boolean
+            Dim cmd As New NpgsqlCommand("UPDATE INDENTMAST SET INC_CANCEL = 'Y', INC_CANCELBY = @UserCode, IND_CANCELDATE = NOW() WHERE INDENTMAST.INC_SLNO = @IndSlno AND INDENTMAST.ST_CODE = @StoreCode")
+            cmd.Parameters.AddWithValue("IndSlno", IndSlno)
+            cmd.Parameters.AddWithValue("UserCode", UserCode)
+            cmd.Parameters.AddWithValue("StoreCode", StoreCode)
+            Return DataAccess.Execute(cmd) > 0
         End Function
 
     End Class

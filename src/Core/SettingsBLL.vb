@@ -1,11 +1,18 @@
+Imports Npgsql
+
 Namespace Cylaza.Mediware.CAS.Core
 
     Public Class SettingsBLL
 
-        ' The financial year that holds the date.
-        Public Function GetFinancialYear(ByVal day As DateTime) As String
-            Dim table = DataAccess.GetTable("SELECT fy_code FROM finyear WHERE $1::date BETWEEN fyd_from AND fyd_to", day)
-            Return If(table.Rows.Count > 0, table.Rows(0)(0).ToString(), Nothing)
+        Public Function GetFinancialYear(ByVal FinDate As DateTime) As String
+            Dim cmd As New NpgsqlCommand("SELECT FINYEAR.FY_CODE FROM FINYEAR WHERE CAST(@FinDate AS DATE) BETWEEN FINYEAR.FYD_FROM AND FINYEAR.FYD_TO")
+            cmd.Parameters.AddWithValue("FinDate", FinDate)
+            Dim dt As New DataTable
+            dt = DataAccess.GetTable(cmd)
+            If dt.Rows.Count > 0 Then
+                Return dt.Rows(0)("FY_CODE").ToString()
+            End If
+            Return Nothing
         End Function
 
     End Class
