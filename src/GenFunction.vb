@@ -3,36 +3,39 @@ Imports System.IO
 Imports System.Web
 Imports System.Web.UI
 
-' The screens' common helpers: session check, scripts for the browser, the log, dates.
 Public Class GenFunction
 
-    ' Sends a visitor with no signed-in user to the sign-in page.
     Public Sub CheckSession()
-        Dim context = HttpContext.Current
-        If context.Session Is Nothing OrElse context.Session("UserCode") Is Nothing Then
-            context.Response.Redirect("~/SignIn.axd")
+        If IsNothing(HttpContext.Current.Session) OrElse IsNothing(HttpContext.Current.Session("UserCode")) Then
+            HttpContext.Current.Response.Redirect("~/SignIn.axd")
         End If
     End Sub
 
     ' Runs the script in the browser after a full postback and after an UpdatePanel postback;
-    ' afterLoad runs it once the page is ready.
-    Public Sub RunScript(ByVal page As Page, ByVal script As String, ByVal afterLoad As Boolean)
-        If afterLoad Then script = "$(function () { " & script & " });"
-        ScriptManager.RegisterStartupScript(page, page.GetType(), script, script, True)
+    ' AfterLoad runs it once the page is ready.
+    Public Sub RunScript(ByVal pg As Page, ByVal Script As String, ByVal AfterLoad As Boolean)
+        If AfterLoad Then
+            Script = "$(function () { " + Script + " });"
+        End If
+        ScriptManager.RegisterStartupScript(pg, pg.GetType(), Script, Script, True)
     End Sub
 
-    Public Sub AddToLogFile(ByVal message As String, ByVal ex As Exception, ByVal userCode As String, ByVal formName As String)
-        Dim folder = HttpRuntime.AppDomainAppPath & "App_Data"
-        Directory.CreateDirectory(folder)
-        File.AppendAllText(Path.Combine(folder, "log.txt"), String.Join(" | ", {DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture), message, userCode, formName, If(ex Is Nothing, "", ex.ToString())}) & Environment.NewLine)
+    Public Sub AddToLogFile(ByVal Message As String, ByVal ex As Exception, ByVal UserCode As String, ByVal FormName As String)
+        Dim strFolder As String = HttpRuntime.AppDomainAppPath + "App_Data"
+        Dim strLine As String = DateTime.Now.ToString("yyyy-MM-dd HH:mm:ss", CultureInfo.InvariantCulture) + " | " + Message + " | " + UserCode + " | " + FormName + " | "
+        If Not IsNothing(ex) Then
+            strLine = strLine + ex.ToString()
+        End If
+        Directory.CreateDirectory(strFolder)
+        File.AppendAllText(Path.Combine(strFolder, "log.txt"), strLine + Environment.NewLine)
     End Sub
 
-    Public Function GetDateString(ByVal value As DateTime, ByVal format As String) As String
-        Return value.ToString(format, CultureInfo.InvariantCulture)
+    Public Function GetDateString(ByVal dt As DateTime, ByVal DateFormat As String) As String
+        Return dt.ToString(DateFormat, CultureInfo.InvariantCulture)
     End Function
 
-    Public Function ConvertToDate(ByVal text As String, ByRef value As DateTime, ByVal format As String) As Boolean
-        Return DateTime.TryParseExact(text, format, CultureInfo.InvariantCulture, DateTimeStyles.None, value)
+    Public Function ConvertToDate(ByVal strDate As String, ByRef dt As DateTime, ByVal DateFormat As String) As Boolean
+        Return DateTime.TryParseExact(strDate, DateFormat, CultureInfo.InvariantCulture, DateTimeStyles.None, dt)
     End Function
 
 End Class

@@ -14,19 +14,34 @@ Public Class IndentLookupHandler
     End Property
 
     Public Sub ProcessRequest(ByVal context As HttpContext) Implements IHttpHandler.ProcessRequest
-        Dim query = context.Request.QueryString
-        Dim table As DataTable
-        Select Case query("kind")
-            Case "item" : table = New IndentPreparationBLL().GetItemLookup(query("term"), query("store"), query("outlet"))
-            Case "outlet" : table = New IndentPreparationBLL().GetOutletLookup(query("term"), query("store"))
-            Case "supplier" : table = New IndentPreparationBLL().GetSupplierLookup(query("term"))
+        Dim Obj As New IndentPreparationBLL
+        Dim dt As New DataTable
+        Dim strTerm As String = context.Request.QueryString("term") + ""
+        Select Case context.Request.QueryString("kind")
+            Case "item"
+                dt = Obj.GetItemLookup(strTerm, context.Request.QueryString("store"), context.Request.QueryString("outlet"))
+            Case "outlet"
+                dt = Obj.GetOutletLookup(strTerm, context.Request.QueryString("store"))
+            Case "supplier"
+                dt = Obj.GetSupplierLookup(strTerm)
             Case Else
                 context.Response.StatusCode = 400
-                Return
+                Exit Sub
         End Select
-        Dim rows = table.Rows.Cast(Of DataRow)().Select(Function(row) table.Columns.Cast(Of DataColumn)().ToDictionary(Function(column) column.ColumnName, Function(column) If(IsDBNull(row(column)), Nothing, row(column))))
+        Dim lstRows As New List(Of Dictionary(Of String, Object))
+        For Each dr As DataRow In dt.Rows
+            Dim row As New Dictionary(Of String, Object)
+            For Each col As DataColumn In dt.Columns
+                If IsDBNull(dr(col)) Then
+                    row(col.ColumnName) = Nothing
+                Else
+                    row(col.ColumnName) = dr(col)
+                End If
+            Next
+            lstRows.Add(row)
+        Next
         context.Response.ContentType = "application/json"
-        context.Response.Write(New JavaScriptSerializer().Serialize(rows.ToList()))
+        context.Response.Write(New JavaScriptSerializer().Serialize(lstRows))
     End Sub
 
 End Class
