@@ -85,20 +85,6 @@ Public Class Browser
         Html = Send(HttpMethod.Post, Screen.Substring(0, Screen.LastIndexOf("/") + 1) & HttpUtility.HtmlDecode(action), New FormUrlEncodedContent(form)).Content.ReadAsStringAsync().Result
     End Sub
 
-    ' An UpdatePanel postback as the page's script sends it; answers the delta.
-    Public Function AsyncPost(ByVal target As String, ByVal changes As Dictionary(Of String, String)) As String
-        Dim form = Fields()
-        For Each change In changes
-            form(change.Key) = change.Value
-        Next
-        form("ScriptManager1") = "UpdatePanel1|" & target
-        form("__EVENTTARGET") = target
-        form("__ASYNCPOST") = "true"
-        Dim request As New HttpRequestMessage(HttpMethod.Post, Site & Screen) With {.Content = New FormUrlEncodedContent(form)}
-        request.Headers.Add("X-MicrosoftAjax", "Delta=true")
-        Return client.SendAsync(request).Result.Content.ReadAsStringAsync().Result
-    End Function
-
     ' A page web method, as the page's script calls it; answers d.
     Public Function WebMethod(ByVal name As String, ByVal args As Object) As String
         Dim body As New StringContent(New JavaScriptSerializer().Serialize(args), Encoding.UTF8, "application/json")

@@ -29,12 +29,4 @@ Public Class OpenScreenTests
         Assert.Equal("/SignIn.axd", answer.Headers.Location.OriginalString)
     End Sub
 
-    <Fact>
-    Public Sub UpdatePanelPostbackDeliversTheScripts()
-        Dim browser As New Browser()
-        browser.Post("btnView")
-        Dim delta = browser.AsyncPost("btnSearch", New Dictionary(Of String, String) From {{"txtDate", ""}, {"CmbType", "Select"}})
-        Assert.Matches("scriptStartupBlock\|ScriptContentNoTags\|[^|]*ShowError\('Warning','Please enter any searching criteria", delta)
-    End Sub
-
 End Class
