@@ -65,7 +65,9 @@ Partial Class PharmacyStore_IndentPreparation
             Dim result = objCommDetails.CheckItemPendingOrder(ItmCode, System.Web.HttpContext.Current.Session("StoreCounter"))
             Return result
         Catch ex As Exception
-            Return ""
+            Dim objGenFun As New GenFunction
+            objGenFun.AddToLogFile("Method : " + System.Reflection.MethodInfo.GetCurrentMethod.Name + " , Exception: " + ex.Message, ex, "", "")
+            Return "Failed to check pending orders of this item"
         Finally
 
         End Try
@@ -649,6 +651,7 @@ Partial Class PharmacyStore_IndentPreparation
             objGenFun.AddToLogFile("Method : " + System.Reflection.MethodInfo.GetCurrentMethod.Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
             objGenFun.RunScript(Me, "ShowError('Error','Failed to save indent preparation ');", True)
             objGenFun.RunScript(Me, "setpageheight();", True)
+            btSave.Enabled = True
         Finally
         End Try
     End Sub
@@ -775,7 +778,7 @@ Partial Class PharmacyStore_IndentPreparation
                 RptAddItems.DataBind()
                 If dtOutletStock.Rows.Count <= 0 Then
                     IndentTypeDdl.SelectedIndex = 0
-                    objGenFun.RunScript(Me, "ShowError('Warning','No item found in " + txtOutlet.Value.ToLower() + "');", True)
+                    objGenFun.RunScript(Me, "ShowError('Warning','No item found in " + HttpUtility.JavaScriptStringEncode(txtOutlet.Value.ToLower()) + "');", True)
                     objGenFun.RunScript(Me, "setpageheight();", True)
                     DefaultFillRepater()
                 End If

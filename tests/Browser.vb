@@ -112,7 +112,7 @@ Public Class Browser
 
     ' The messages the server has the page's script show: "Kind: text".
     Public Function Messages() As List(Of String)
-        Return Regex.Matches(Html.Substring(Html.IndexOf("</head>") + 1), "ShowError\('(\w+)', ?'([^']*)'\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value & ": " & m.Groups(2).Value.Trim()).ToList()
+        Return Regex.Matches(Html.Substring(Html.IndexOf("</head>") + 1), "ShowError\('(\w+)', ?'((?:[^'\\]|\\.)*)'\)").Cast(Of Match)().Select(Function(m) m.Groups(1).Value & ": " & Regex.Unescape(m.Groups(2).Value).Trim()).ToList()
     End Function
 
     ' Picks an outlet and enters an item in the entry row as the page's script does (the look-up's

@@ -61,6 +61,9 @@ Public Class RequisitionStockTests
         browser.Html = dialog
         browser.Post("BtnloadStockInOutLetOrStore", changes:=Fields("hidReorderLevel", "I", "txtOutlet", "Emergency Pharmacy", "txtoutlethidden", "ER01"))
         Assert.Equal({"Warning: No item found in emergency pharmacy"}, browser.Messages())
+        browser.Html = dialog
+        browser.Post("BtnloadStockInOutLetOrStore", changes:=Fields("hidReorderLevel", "I", "txtOutlet", "St. Mary's Pharmacy", "txtoutlethidden", "ER01"))
+        Assert.Equal({"Warning: No item found in st. mary's pharmacy"}, browser.Messages())
     End Sub
 
     <Fact>
