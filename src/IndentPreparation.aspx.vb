@@ -793,7 +793,7 @@ Partial Class PharmacyStore_IndentPreparation
                 RptAddItems.DataBind()
                 If dtOutletStock.Rows.Count <= 0 Then
                     IndentTypeDdl.SelectedIndex = 0
-                    objGenFun.RunScript(Me, "ShowError('Warning','No item found in " + Session("CounterName").ToString().ToLower() + "');", True)
+                    objGenFun.RunScript(Me, "ShowError('Warning','No item found in " + HttpUtility.JavaScriptStringEncode(Session("CounterName").ToString().ToLower()) + "');", True)
                     objGenFun.RunScript(Me, "setpageheight();", True)
                     DefaultFillRepater()
                 End If
