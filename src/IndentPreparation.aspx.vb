@@ -300,7 +300,6 @@ Partial Class PharmacyStore_IndentPreparation
                             Exit Sub
                         End If
                     End With
-                    Dim dtnew As Repeater = RptAddItems
                     dt.Clear()
                     For i As Integer = 0 To RptAddItems.Items.Count - 1
                         dr = dt.NewRow()
@@ -310,33 +309,33 @@ Partial Class PharmacyStore_IndentPreparation
                         Else
                             dr("Sl") = slnocal
                         End If
-                        If CType(dtnew.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value <> "1" Then
+                        If CType(RptAddItems.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value <> "1" Then
                             virtualSlno = virtualSlno + 1
                         End If
                         dr("VSl") = virtualSlno
-                        dr("Item") = CType(dtnew.Items(i).FindControl("TxtItembind"), HtmlInputText).Value
-                        dr("Itemcode") = CType(dtnew.Items(i).FindControl("TxtItembindhidden"), HtmlInputHidden).Value
-                        dr("supcode") = CType(dtnew.Items(i).FindControl("txtSupplierbindhidden"), HtmlInputHidden).Value
-                        dr("Quantity") = CType(dtnew.Items(i).FindControl("TxtQtybind"), HtmlInputText).Value
+                        dr("Item") = CType(RptAddItems.Items(i).FindControl("TxtItembind"), HtmlInputText).Value
+                        dr("Itemcode") = CType(RptAddItems.Items(i).FindControl("TxtItembindhidden"), HtmlInputHidden).Value
+                        dr("supcode") = CType(RptAddItems.Items(i).FindControl("txtSupplierbindhidden"), HtmlInputHidden).Value
+                        dr("Quantity") = CType(RptAddItems.Items(i).FindControl("TxtQtybind"), HtmlInputText).Value
                         Dim dt12 As DateTime
-                        If CType(dtnew.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim.Length > 0 Then
-                            If Not objGenFun.ConvertToDate(CType(dtnew.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim, dt12, "dd/MM/yyyy") Then
+                        If CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim.Length > 0 Then
+                            If Not objGenFun.ConvertToDate(CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim, dt12, "dd/MM/yyyy") Then
                                 dr("Date") = Date.MinValue
                             End If
                             dr("Date") = dt12
                         Else
                             dr("Date") = Date.MinValue
                         End If
-                        dr("Unit") = CType(dtnew.Items(i).FindControl("txtUnitbind"), HtmlInputText).Value
-                        dr("Supplier") = CType(dtnew.Items(i).FindControl("txtSupplierbind"), HtmlInputText).Value
-                        dr("Saved") = CType(dtnew.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
-                        dr("Removed") = CType(dtnew.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value
-                        dr("ITN_SLNO") = Val(CType(dtnew.Items(i).FindControl("hidItnSlno"), HtmlInputHidden).Value.Trim())
-                        dr("PSTITN_QOH") = CType(dtnew.Items(i).FindControl("txtQOH"), HtmlInputText).Value
-                        dr("Loc_stock") = Val(CType(dtnew.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value)
-                        dr("POQTY") = Val(CType(dtnew.Items(i).FindControl("txtPOQty"), HtmlInputText).Value)
-                        dr("ROLQTY") = Val(CType(dtnew.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value)
-                        dr("ReqSlno") = CType(dtnew.Items(i).FindControl("hdnReqSlno"), HtmlInputHidden).Value
+                        dr("Unit") = CType(RptAddItems.Items(i).FindControl("txtUnitbind"), HtmlInputText).Value
+                        dr("Supplier") = CType(RptAddItems.Items(i).FindControl("txtSupplierbind"), HtmlInputText).Value
+                        dr("Saved") = CType(RptAddItems.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
+                        dr("Removed") = CType(RptAddItems.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value
+                        dr("ITN_SLNO") = Val(CType(RptAddItems.Items(i).FindControl("hidItnSlno"), HtmlInputHidden).Value.Trim())
+                        dr("PSTITN_QOH") = CType(RptAddItems.Items(i).FindControl("txtQOH"), HtmlInputText).Value
+                        dr("Loc_stock") = Val(CType(RptAddItems.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value)
+                        dr("POQTY") = Val(CType(RptAddItems.Items(i).FindControl("txtPOQty"), HtmlInputText).Value)
+                        dr("ROLQTY") = Val(CType(RptAddItems.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value)
+                        dr("ReqSlno") = CType(RptAddItems.Items(i).FindControl("hdnReqSlno"), HtmlInputHidden).Value
                         dt.Rows.Add(dr)
 
                     Next
@@ -413,10 +412,9 @@ Partial Class PharmacyStore_IndentPreparation
 
                 Case "EditRow"
                     hdnMode.Value = "E"
-                    Dim dtnew As Repeater = RptAddItems
                     dt.Clear()
                     For i As Integer = 0 To RptAddItems.Items.Count - 1
-                        If e.CommandArgument = CType(dtnew.Items(i).FindControl("slnohidden"), HtmlInputHidden).Value Then
+                        If e.CommandArgument = CType(RptAddItems.Items(i).FindControl("slnohidden"), HtmlInputHidden).Value Then
 
                             With RptAddItems.Controls(RptAddItems.Controls.Count - 1).Controls(0)
                                 CType(.FindControl("footerslno"), HtmlInputHidden).Value = CType(RptAddItems.Items(i).FindControl("slnohidden"), HtmlInputHidden).Value
@@ -443,22 +441,21 @@ Partial Class PharmacyStore_IndentPreparation
                     Next
 
                 Case "DeleteRow"
-                    Dim dtnew As Repeater = RptAddItems
                     dt.Clear()
                     For i As Integer = 0 To RptAddItems.Items.Count - 1
                         dr = dt.NewRow()
 
                         slnocal = slnocal + 1
                         dr("Sl") = slnocal
-                        dr("Item") = CType(dtnew.Items(i).FindControl("TxtItembind"), HtmlInputText).Value
-                        dr("Itemcode") = CType(dtnew.Items(i).FindControl("TxtItembindhidden"), HtmlInputHidden).Value
-                        dr("supcode") = CType(dtnew.Items(i).FindControl("txtSupplierbindhidden"), HtmlInputHidden).Value
-                        dr("Quantity") = CType(dtnew.Items(i).FindControl("TxtQtybind"), HtmlInputText).Value
+                        dr("Item") = CType(RptAddItems.Items(i).FindControl("TxtItembind"), HtmlInputText).Value
+                        dr("Itemcode") = CType(RptAddItems.Items(i).FindControl("TxtItembindhidden"), HtmlInputHidden).Value
+                        dr("supcode") = CType(RptAddItems.Items(i).FindControl("txtSupplierbindhidden"), HtmlInputHidden).Value
+                        dr("Quantity") = CType(RptAddItems.Items(i).FindControl("TxtQtybind"), HtmlInputText).Value
 
 
                         Dim dt12 As DateTime
-                        If CType(dtnew.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim.Length > 0 Then
-                            If Not objGenFun.ConvertToDate(CType(dtnew.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim, dt12, "dd/MM/yyyy") Then
+                        If CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim.Length > 0 Then
+                            If Not objGenFun.ConvertToDate(CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim, dt12, "dd/MM/yyyy") Then
                                 dr("Date") = Date.MinValue
                             End If
                             dr("Date") = dt12
@@ -467,25 +464,25 @@ Partial Class PharmacyStore_IndentPreparation
                         End If
 
 
-                        dr("Unit") = CType(dtnew.Items(i).FindControl("txtUnitbind"), HtmlInputText).Value
-                        dr("Supplier") = CType(dtnew.Items(i).FindControl("txtSupplierbind"), HtmlInputText).Value
+                        dr("Unit") = CType(RptAddItems.Items(i).FindControl("txtUnitbind"), HtmlInputText).Value
+                        dr("Supplier") = CType(RptAddItems.Items(i).FindControl("txtSupplierbind"), HtmlInputText).Value
 
-                        dr("Saved") = CType(dtnew.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
-                        dr("ITN_SLNO") = CType(dtnew.Items(i).FindControl("hidItnSlno"), HtmlInputHidden).Value
-                        dr("PSTITN_QOH") = CType(dtnew.Items(i).FindControl("txtQOH"), HtmlInputText).Value
-                        dr("Loc_stock") = Val(CType(dtnew.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value)
-                        dr("POQTY") = Val(CType(dtnew.Items(i).FindControl("txtPOQty"), HtmlInputText).Value)
-                        dr("ROLQTY") = Val(CType(dtnew.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value)
-                        dr("ReqSlno") = CType(dtnew.Items(i).FindControl("hdnReqSlno"), HtmlInputHidden).Value
-                        dr("Saved") = CType(dtnew.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
-                        If e.CommandArgument = CType(dtnew.Items(i).FindControl("slnohidden"), HtmlInputHidden).Value Then
+                        dr("Saved") = CType(RptAddItems.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
+                        dr("ITN_SLNO") = CType(RptAddItems.Items(i).FindControl("hidItnSlno"), HtmlInputHidden).Value
+                        dr("PSTITN_QOH") = CType(RptAddItems.Items(i).FindControl("txtQOH"), HtmlInputText).Value
+                        dr("Loc_stock") = Val(CType(RptAddItems.Items(i).FindControl("txtlocstockbind"), HtmlInputText).Value)
+                        dr("POQTY") = Val(CType(RptAddItems.Items(i).FindControl("txtPOQty"), HtmlInputText).Value)
+                        dr("ROLQTY") = Val(CType(RptAddItems.Items(i).FindControl("TxtROLQty"), HtmlInputText).Value)
+                        dr("ReqSlno") = CType(RptAddItems.Items(i).FindControl("hdnReqSlno"), HtmlInputHidden).Value
+                        dr("Saved") = CType(RptAddItems.Items(i).FindControl("HidSaved"), HtmlInputHidden).Value
+                        If e.CommandArgument = CType(RptAddItems.Items(i).FindControl("slnohidden"), HtmlInputHidden).Value Then
 
 
                             dr("Removed") = 1
                         Else
-                            dr("Removed") = CType(dtnew.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value
+                            dr("Removed") = CType(RptAddItems.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value
                         End If
-                        If CType(dtnew.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value <> "1" Then
+                        If CType(RptAddItems.Items(i).FindControl("hidRemoved"), HtmlInputHidden).Value <> "1" Then
                         Else
                             virtualSlno = virtualSlno - 1
                         End If
