@@ -12,7 +12,6 @@ Partial Class PharmacyStore_IndentPreparation
     Inherits System.Web.UI.Page
     Implements System.Web.SessionState.IRequiresSessionState
 
-    Dim decimalCount As Decimal
     Dim objGenFun As New GenFunction
     Protected Sub Page_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Load
         Try
@@ -250,10 +249,8 @@ Partial Class PharmacyStore_IndentPreparation
 
     Protected Sub RptAddItems_ItemCommand(source As Object, e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles RptAddItems.ItemCommand
         Try
-            Dim EditSlNo As Boolean = False
             Dim dt As New DataTable
             Dim slnocal As Integer = 0
-            Dim sltrue As Integer = 0
             Dim virtualSlno As Integer = 0
             Dim dr As DataRow
             Dim UpdatEdit As Integer = 0
@@ -275,7 +272,6 @@ Partial Class PharmacyStore_IndentPreparation
             dt.Columns.Add("POQTY")
             dt.Columns.Add("ROLQTY")
             dt.Columns.Add("ReqSlno")
-            Dim slno As Integer = 0
             Select Case e.CommandName
                 Case "AddRow"
 
