@@ -313,12 +313,12 @@ Partial Class PharmacyStore_IndentPreparation
                         dr("Itemcode") = CType(RptAddItems.Items(i).FindControl("TxtItembindhidden"), HtmlInputHidden).Value
                         dr("supcode") = CType(RptAddItems.Items(i).FindControl("txtSupplierbindhidden"), HtmlInputHidden).Value
                         dr("Quantity") = CType(RptAddItems.Items(i).FindControl("TxtQtybind"), HtmlInputText).Value
-                        Dim dt12 As DateTime
+                        Dim dtDate As DateTime
                         If CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim.Length > 0 Then
-                            If Not objGenFun.ConvertToDate(CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim, dt12, "dd/MM/yyyy") Then
+                            If Not objGenFun.ConvertToDate(CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim, dtDate, "dd/MM/yyyy") Then
                                 dr("Date") = Date.MinValue
                             End If
-                            dr("Date") = dt12
+                            dr("Date") = dtDate
                         Else
                             dr("Date") = Date.MinValue
                         End If
@@ -360,12 +360,12 @@ Partial Class PharmacyStore_IndentPreparation
 
                         dr("Quantity") = CType(.FindControl("TxtQty"), HtmlInputText).Value
 
-                        Dim dt12 As DateTime
+                        Dim dtDate As DateTime
                         If CType(.FindControl("txtDate"), HtmlInputText).Value.Trim.Length > 0 Then
-                            If Not objGenFun.ConvertToDate(CType(.FindControl("txtDate"), HtmlInputText).Value.Trim, dt12, "dd/MM/yyyy") Then
+                            If Not objGenFun.ConvertToDate(CType(.FindControl("txtDate"), HtmlInputText).Value.Trim, dtDate, "dd/MM/yyyy") Then
                                 dr("Date") = Date.MinValue
                             End If
-                            dr("Date") = dt12
+                            dr("Date") = dtDate
                         Else
                             dr("Date") = Date.MinValue
                         End If
@@ -449,12 +449,12 @@ Partial Class PharmacyStore_IndentPreparation
                         dr("Quantity") = CType(RptAddItems.Items(i).FindControl("TxtQtybind"), HtmlInputText).Value
 
 
-                        Dim dt12 As DateTime
+                        Dim dtDate As DateTime
                         If CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim.Length > 0 Then
-                            If Not objGenFun.ConvertToDate(CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim, dt12, "dd/MM/yyyy") Then
+                            If Not objGenFun.ConvertToDate(CType(RptAddItems.Items(i).FindControl("txtDatebind"), HtmlInputText).Value.Trim, dtDate, "dd/MM/yyyy") Then
                                 dr("Date") = Date.MinValue
                             End If
-                            dr("Date") = dt12
+                            dr("Date") = dtDate
                         Else
                             dr("Date") = Date.MinValue
                         End If
@@ -573,13 +573,13 @@ Partial Class PharmacyStore_IndentPreparation
             dt = Obj.FetchIncSLNO(Session("HoCode"))
             IndPrepI.IN_NO = hidIndentNo.Value.Trim
             IndPrepI.INC_SLNO = hidInSlno.Value.Trim
-            Dim dt12 As DateTime
+            Dim dtDate As DateTime
             If Datelbl.Value.Trim.Trim.Length > 0 Then
-                If Not genFun.ConvertToDate(Datelbl.Value.Trim, dt12, "dd/MM/yyyy") Then
+                If Not genFun.ConvertToDate(Datelbl.Value.Trim, dtDate, "dd/MM/yyyy") Then
                     genFun.RunScript(Me, "setpageheight();", True)
                     Throw New Exception("Invalid date")
                 End If
-                IndPrepI.IND_DATE = dt12
+                IndPrepI.IND_DATE = dtDate
             Else
                 IndPrepI.IND_DATE = Date.Now
 
@@ -668,7 +668,7 @@ Partial Class PharmacyStore_IndentPreparation
             End If
 
             Dim Obj As New IndentPreparationBLL
-            Dim dt15 As New DataTable
+            Dim dtPendingReq As New DataTable
             txtOutlet.Disabled = False
             If IndentTypeDdl.SelectedValue = "R" Then
                 txtOutlet.Disabled = True
@@ -686,9 +686,9 @@ Partial Class PharmacyStore_IndentPreparation
 
             If IndentTypeDdl.SelectedIndex > 0 Then
                 If IndentTypeDdl.SelectedValue = "P" Then
-                    dt15 = Obj.GetPendingRequesition("S"c, Session("StoreCounter"), Session("HoCode"), txtoutlethidden.Value.Trim, hdnpramQtnbased.Value, 0, "", "", PoType)
+                    dtPendingReq = Obj.GetPendingRequesition("S"c, Session("StoreCounter"), Session("HoCode"), txtoutlethidden.Value.Trim, hdnpramQtnbased.Value, 0, "", "", PoType)
 
-                    If dt15.Rows.Count <= 0 Then
+                    If dtPendingReq.Rows.Count <= 0 Then
                         IndentTypeDdl.SelectedIndex = 0
                         objGenFun.RunScript(Me, "ShowError('Warning','No item found  ');", True)
                         objGenFun.RunScript(Me, "setpageheight();", True)
@@ -696,7 +696,7 @@ Partial Class PharmacyStore_IndentPreparation
                         Exit Sub
                     End If
 
-                    RptAddItems.DataSource = dt15
+                    RptAddItems.DataSource = dtPendingReq
                     RptAddItems.DataBind()
                 ElseIf IndentTypeDdl.SelectedValue = "O" Or IndentTypeDdl.SelectedValue = "T" Then
                     objGenFun.RunScript(Me, "ReorderLevelDialog('" + IndentTypeDdl.SelectedValue + "');", True)
@@ -708,9 +708,9 @@ Partial Class PharmacyStore_IndentPreparation
 
                 ElseIf IndentTypeDdl.SelectedValue = "R" Then
                     'Store Requisition 
-                    dt15 = Obj.GetPendingRequesition("S"c, Session("StoreCounter"), Session("HoCode"), "", hdnpramQtnbased.Value, Val(txtMaxItems.Value), "", "", PoType)
+                    dtPendingReq = Obj.GetPendingRequesition("S"c, Session("StoreCounter"), Session("HoCode"), "", hdnpramQtnbased.Value, Val(txtMaxItems.Value), "", "", PoType)
 
-                    If dt15.Rows.Count <= 0 Then
+                    If dtPendingReq.Rows.Count <= 0 Then
                         IndentTypeDdl.SelectedIndex = 0
                         objGenFun.RunScript(Me, "ShowError('Warning','No item found  ');", True)
                         objGenFun.RunScript(Me, "setpageheight();", True)
@@ -718,7 +718,7 @@ Partial Class PharmacyStore_IndentPreparation
                         DefaultFillRepater()
                         Exit Sub
                     End If
-                    Dim dv = New DataView(dt15)
+                    Dim dv = New DataView(dtPendingReq)
                     Dim dt As DataTable = dv.ToTable(True, "SR_NO", "DATE", "SRC_SLNO", "SRC_REQUEST")
                     dt.Columns.Add("ITEM")
                     dt.Columns.Add("ITEMCODE")
@@ -819,13 +819,13 @@ Partial Class PharmacyStore_IndentPreparation
 
 
             If txtDate.Value.Trim.Length > 0 Then
-                Dim dt12 As DateTime
+                Dim dtDate As DateTime
 
-                If Not objGenFun.ConvertToDate(txtDate.Value.Trim, dt12, "dd/MM/yyyy") Then
+                If Not objGenFun.ConvertToDate(txtDate.Value.Trim, dtDate, "dd/MM/yyyy") Then
                     Throw New Exception("Invalid Date")
                 End If
 
-                strCommandName = strCommandName + " AND INDENTMAST.IND_DATE between to_date('" + objGenFun.GetDateString(dt12, "dd/MM/yyyy") + " 00:00:00','dd/MM/yyyy hh24:mi:ss') and to_date('" + objGenFun.GetDateString(dt12, "dd/MM/yyyy") + " 23:59:59','dd/MM/yyyy hh24:mi:ss') "
+                strCommandName = strCommandName + " AND INDENTMAST.IND_DATE between to_date('" + objGenFun.GetDateString(dtDate, "dd/MM/yyyy") + " 00:00:00','dd/MM/yyyy hh24:mi:ss') and to_date('" + objGenFun.GetDateString(dtDate, "dd/MM/yyyy") + " 23:59:59','dd/MM/yyyy hh24:mi:ss') "
             End If
             If txtIndentNo.Value.Trim.Length > 0 Then
                 strCommandName = strCommandName + " and INDENTMAST.IN_NO like '%" + txtIndentNo.Value.Trim.Replace("'", "''") + "%'"
@@ -994,11 +994,11 @@ Partial Class PharmacyStore_IndentPreparation
 
         End Try
     End Sub
-    Protected Function DateCheck(ByVal FrDFate As Object) As String
-        If IsDBNull(FrDFate) Then
+    Protected Function DateCheck(ByVal ItemDate As Object) As String
+        If IsDBNull(ItemDate) Then
             DateCheck = Date.Now.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
         Else
-            DateCheck = CDate(FrDFate).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
+            DateCheck = CDate(ItemDate).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
         End If
     End Function
 
@@ -1063,7 +1063,7 @@ Partial Class PharmacyStore_IndentPreparation
     End Sub
     Public Sub LoadPendingStoreReq()
 
-        Dim dt15 As New DataTable
+        Dim dtPendingReq As New DataTable
         Dim Obj As New IndentPreparationBLL
         Dim genObj As New GenFunction
 
@@ -1074,9 +1074,9 @@ Partial Class PharmacyStore_IndentPreparation
             srcSlnos = hdnPendSrcSlno.Value.Replace("'", "''").Replace(",", "','")
             itemcodes = hdnPendItCode.Value.Replace("'", "''").Replace(",", "','")
 
-            dt15 = Obj.GetPendingRequesition("S"c, Session("StoreCounter"), Session("HoCode"), "", hdnpramQtnbased.Value, Val(txtMaxItems.Value), srcSlnos, itemcodes, "O")
+            dtPendingReq = Obj.GetPendingRequesition("S"c, Session("StoreCounter"), Session("HoCode"), "", hdnpramQtnbased.Value, Val(txtMaxItems.Value), srcSlnos, itemcodes, "O")
 
-            If dt15.Rows.Count <= 0 Then
+            If dtPendingReq.Rows.Count <= 0 Then
                 IndentTypeDdl.SelectedIndex = 0
                 objGenFun.RunScript(Me, "ShowError('Warning','No item found  ');", True)
                 objGenFun.RunScript(Me, "setpageheight();", True)
@@ -1085,14 +1085,14 @@ Partial Class PharmacyStore_IndentPreparation
                 Exit Sub
             End If
             If hdnItemWiseSelect.Value = "Y" Then
-                Dim dv = New DataView(dt15)
+                Dim dv = New DataView(dtPendingReq)
                 Dim dt As DataTable = dv.ToTable(True, "SR_NO", "DATE", "SRC_SLNO", "SRC_REQUEST", "ITEM", "ITEMCODE")
                 rptPendStoreReq.DataSource = dt.Select("", "DATE,SR_NO")
                 rptPendStoreReq.DataBind()
                 objGenFun.RunScript(Me, "ShowStoreReqDialog();", True)
 
             Else
-                RptAddItems.DataSource = dt15
+                RptAddItems.DataSource = dtPendingReq
                 RptAddItems.DataBind()
                 repeaterSlnoSet()
             End If
