@@ -491,11 +491,11 @@ Partial Class PharmacyStore_IndentPreparation
                     RptAddItems.DataBind()
                     CType(RptAddItems.Controls(RptAddItems.Controls.Count - 1).Controls(0).FindControl("txtDate"), HtmlInputText).Value = New GenFunction().GetDateString(Date.Now.Date, "dd/MM/yyyy")
                     Try
-                        If (RptAddItems.Items.Count - 1 > Val(e.Item.ItemIndex - 1)) And Val(e.Item.ItemIndex) > 0 Then
-                            CType(RptAddItems.Items(Val(e.Item.ItemIndex) - 1).FindControl("TxtQtybind"), HtmlInputText).Focus()
+                        If (RptAddItems.Items.Count - 1 > e.Item.ItemIndex - 1) And e.Item.ItemIndex > 0 Then
+                            CType(RptAddItems.Items(e.Item.ItemIndex - 1).FindControl("TxtQtybind"), HtmlInputText).Focus()
 
                         Else
-                            CType(RptAddItems.Items(Val(e.Item.ItemIndex) + 1).FindControl("TxtQtybind"), HtmlInputText).Focus()
+                            CType(RptAddItems.Items(e.Item.ItemIndex + 1).FindControl("TxtQtybind"), HtmlInputText).Focus()
                         End If
 
                     Catch ex As Exception
@@ -574,7 +574,7 @@ Partial Class PharmacyStore_IndentPreparation
             IndPrepI.IN_NO = hidIndentNo.Value.Trim
             IndPrepI.INC_SLNO = hidInSlno.Value.Trim
             Dim dtDate As DateTime
-            If Datelbl.Value.Trim.Trim.Length > 0 Then
+            If Datelbl.Value.Trim.Length > 0 Then
                 If Not genFun.ConvertToDate(Datelbl.Value.Trim, dtDate, "dd/MM/yyyy") Then
                     genFun.RunScript(Me, "setpageheight();", True)
                     Throw New Exception("Invalid date")
@@ -1009,7 +1009,7 @@ Partial Class PharmacyStore_IndentPreparation
 
     Protected Sub BtnTepDelete_ServerClick(sender As Object, e As EventArgs) Handles BtnTepDelete.ServerClick
         Try
-            If hidInSlno.Value.Trim.Trim.Length > 0 And RptAddItems.Items.Count > 0 Then
+            If hidInSlno.Value.Trim.Length > 0 And RptAddItems.Items.Count > 0 Then
                 Dim res As Boolean = False
                 res = New PharmacyStoreBLL().UpdateIndentCancellation(hidInSlno.Value.Trim, Session("UserCode"), Session("StoreCounter"))
                 If res Then
